@@ -82,21 +82,23 @@ Module GPIB32Funcs
     ' Lists, for each primary address up to NOADDR, the device there, or else each device that
     ' listens only at one of its secondary addresses, packed; at most limit entries.
     Public Sub FindLstn(ByVal board As Integer, ByVal addrlist() As Short, ByVal results() As Short, ByVal limit As Integer)
-        Dim found As Integer = 0
+        Dim listeners As New List(Of Integer)
         Dim i As Integer = 0
         Do While addrlist(i) <> NOADDR
             Dim pad As Integer = addrlist(i)
-            ' 95 stands for the primary address alone; 96 to 126 are its secondary addresses.
-            For sad As Integer = 95 To 126
-                Dim address As Integer = If(sad = 95, pad, sad * 256 + pad)
-                If found < limit AndAlso Listener(address) IsNot Nothing Then
-                    results(found) = address
-                    found += 1
-                    If sad = 95 Then Exit For
-                End If
-            Next
+            If Listener(pad) IsNot Nothing Then
+                listeners.Add(pad)
+            Else
+                For sad As Integer = 96 To 126
+                    If Listener(sad * 256 + pad) IsNot Nothing Then listeners.Add(sad * 256 + pad)
+                Next
+            End If
             i += 1
         Loop
+        Dim found As Integer = Math.Min(listeners.Count, limit)
+        For n As Integer = 0 To found - 1
+            results(n) = listeners(n)
+        Next
         Done(found)
     End Sub
 

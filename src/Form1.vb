@@ -132,8 +132,8 @@ Friend Class Form1
         addrlist(30) = -1 '     ' Terminate the list with NOADDR.
         GPIB32Funcs.FindLstn(Bd, addrlist, Devlist, padlist)
         If GPIB32Funcs.ibsta And EERR Then
-            If GPIB32Funcs.iberr And -1 Or GPIB32Funcs.iberr And -1 Then
-                '               ' Just a warning to the user.
+            If GPIB32Funcs.iberr = ETAB Or GPIB32Funcs.iberr = EBUS Then
+                '               ' Just a warning to the user: more listeners than the list holds, or none on the bus.
             Else
                 gpiberr("FindLstn error")
                 txtError.Text = RetMsg

@@ -10,6 +10,8 @@ Module GPIB32Funcs
     Public ibcnt As Integer
     Public Const EERR As Integer = &H8000
     Public Const IbaPAD As Integer = &H1
+    Public Const EBUS As Integer = 14
+    Public Const ETAB As Integer = 20
 
     Private Const TIMO As Integer = &H4000
     Private Const [END] As Integer = &H2000

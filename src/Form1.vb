@@ -377,7 +377,7 @@ showaddr:
 
     Private Sub cmdSet_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSet.Click
 
-        Dim masterloop As Short
+        Dim masterloop As Double
 
         Dim addrlen As Short
         Dim nsave As Short
@@ -401,7 +401,7 @@ showaddr:
             ' ok to set the address
 
              ' check against the extended address range
-            If masterloop >= 100 And masterloop <= 3030 Then
+            If masterloop >= 100 And masterloop <= 3030 And masterloop Mod 100 <= 30 Then
                 addrlen = Len(txtAddr.Text)
 
 

@@ -83,6 +83,8 @@ Public Class Form1Tests
     <InlineData("7", "Device not present at address  7.  Check device address and retry", 7)>
     <InlineData("0", "New Device address same as Controller's address,  please reenter", 4)>
     <InlineData("31", "Device Address outside of 0 to 30 or 100 to 3030 range, please reenter", 4)>
+    <InlineData("40000", "Device Address outside of 0 to 30 or 100 to 3030 range, please reenter", 4)>
+    <InlineData("540", "Device Address outside of 0 to 30 or 100 to 3030 range, please reenter", 4)>
     Public Sub Set_PacksTheAddressAndAsksForAListener(ByVal entry As String, ByVal results As String, ByVal address As Short)
         Initialized("4 512 1005")
         form.txtAddr.Text = entry

@@ -592,6 +592,8 @@ selxit:
     End Sub
 
     Private Sub cmdCloseFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCloseFile.Click
+        ' Recording writes to sw, so it stops with the file.
+        cmdStopRecord_Click(cmdStopRecord, New System.EventArgs())
         sw.Close()
         cmdWrtData.Enabled = False
         cmdCloseFile.Enabled = False
@@ -615,6 +617,10 @@ selxit:
         ' message.
         If Val(txtTimeDelay.Text) < 100 Then
             MsgBox("Time Delay value mising or less than 100 ms.  Reenter.")
+            Exit Sub
+        End If
+        If FileOpenFlg = 0 Then
+            MsgBox("No data file open.  Open a file before recording.")
             Exit Sub
         End If
         Timer1.Interval = Val(txtTimeDelay.Text)

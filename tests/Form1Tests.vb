@@ -243,13 +243,23 @@ Public Class Form1Tests
         form.cmdStopRecord.PerformClick()
         Assert.True(form.cmdStartRecord.Enabled And Not form.cmdStopRecord.Enabled)
         Assert.Equal(" 3", form.txtRecordCnt.Text)
+        ' Close File during recording stops it, so the next tick writes to no closed file.
+        form.cmdStartRecord.PerformClick()
         form.cmdCloseFile.PerformClick()
+        Assert.True(form.cmdStartRecord.Enabled And Not form.cmdStopRecord.Enabled)
+        form.Timer1_Tick(form.Timer1, EventArgs.Empty)
         Assert.Equal(Enumerable.Repeat("GPIB32Funcs stand-in,device at 4", 3), IO.File.ReadAllLines(file))
     End Sub
 
-    <Fact>
-    Public Sub StartRecording_UnderAHundredMillisecondsStops()
-        Initialized("4").txtTimeDelay.Text = "99"
+    <Theory>
+    <InlineData("99", True)>
+    <InlineData("100", False)>
+    Public Sub StartRecording_UnderAHundredMillisecondsOrWithoutAFileStops(ByVal delay As String, ByVal fileOpen As Boolean)
+        Initialized("4").txtTimeDelay.Text = delay
+        If fileOpen Then
+            DataFile("start.txt")
+            Answering(Sub() form.cmdOpenFile.PerformClick())
+        End If
         Assert.Equal(1, Answering(Sub() form.cmdStartRecord.PerformClick()))
         Assert.False(form.Timer1.Enabled Or form.cmdStopRecord.Enabled)
     End Sub

@@ -99,6 +99,11 @@ Friend Class Form1
         If FileOpenFlg = 1 Then sw.Close()
         End
     End Sub
+
+    Private Sub Form1_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' Closing the window, like Exit, closes the data file, so that its buffered lines are written.
+        If FileOpenFlg = 1 Then sw.Close()
+    End Sub
     Private Sub cmdFindLstn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdFindLstn.Click
         Dim matchstring As String
         Dim Numfound As Integer

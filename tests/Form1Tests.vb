@@ -215,6 +215,12 @@ Public Class Form1Tests
             Assert.True(form.cmdOpenFile.Enabled And Not form.cmdWrtData.Enabled)
         Next
         Assert.Equal({"GPIB32Funcs stand-in,device at 4", "0"}, IO.File.ReadAllLines(file))
+        ' Closing the window instead of Close File keeps what was written.
+        Answering(Sub() form.cmdOpenFile.PerformClick())
+        Send("*idn?")
+        form.cmdWrtData.PerformClick()
+        form.Close()
+        Assert.Equal(3, IO.File.ReadAllLines(file).Length)
     End Sub
 
     <Fact>

@@ -226,7 +226,6 @@ showaddr:
     Private Sub cmdInitialize_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdInitialize.Click
 
         GPIB32Funcs.SendIFC(Bd)
-        Dim tmp3 As Short
         Dim winput As Short
 
         If GPIB32Funcs.ibsta And EERR Then
@@ -236,10 +235,9 @@ showaddr:
             Exit Sub
         Else
             txtError.Visible = False
-            tmp3 = 0
             ' The controller's primary address must be known before FindLstn, because the address
             ' list leaves it out.
-            GPIB32Funcs.ibask(tmp3, IbaPAD, Ctlraddr)
+            GPIB32Funcs.ibask(Bd, IbaPAD, Ctlraddr)
             If GPIB32Funcs.ibsta And EERR Then
                 gpiberr("ibpad error")
                 txtError.Text = RetMsg
@@ -324,8 +322,8 @@ showaddr:
 
 
     Private Sub cmdRST_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRST.Click
-        Dim Send2 As String
-        Send2 = "*RST"
+        Dim Sendstring As String
+        Sendstring = "*RST"
         Dim Receivestring As String
 
         Receivestring = SPACE80S
@@ -334,7 +332,7 @@ showaddr:
         combCmd.Text = ""
 
         Senddata = 1  ' send delimiter string with instruction
-        GPIB32Funcs.Send(Bd, Module3.addr, Send2, Senddata)
+        GPIB32Funcs.Send(Bd, Module3.addr, Sendstring, Senddata)
         If (GPIB32Funcs.ibsta And EERR) Then
             gpiberr("Send error")
             txtError.Text = RetMsg
@@ -382,13 +380,13 @@ showaddr:
 
     Private Sub cmdSet_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSet.Click
 
-        Dim masterloop As Double
+        Dim addrnum As Double
 
         Dim addrlen As Short
         Dim nsave As Short
         Dim high As Short
         Dim low As Short
-        Dim tmp4 As Short
+        Dim listen As Short
 
         txtError.Visible = False
 
@@ -397,16 +395,16 @@ showaddr:
         ' if 4 characters, make sure it's in the valid range of 100 to 3030
         ' if it's too high a number alert the user
         ' check system to make sure it's a good number
-        masterloop = Val(txtAddr.Text)
+        addrnum = Val(txtAddr.Text)
 
-        If masterloop <> Ctlraddr Then
+        If addrnum <> Ctlraddr Then
             ' FoundFlg stays 0 unless ibln reports a listener, or the entry was rejected before
             ' that.
             FoundFlg = 0
             ' ok to set the address
 
              ' check against the extended address range
-            If masterloop >= 100 And masterloop <= 3030 And masterloop Mod 100 <= 30 Then
+            If addrnum >= 100 And addrnum <= 3030 And addrnum Mod 100 <= 30 Then
                 addrlen = Len(txtAddr.Text)
 
 
@@ -432,7 +430,7 @@ showaddr:
                 End If
 
             Else
-                If masterloop >= 0 And masterloop <= 30 Then '      ' check everything else
+                If addrnum >= 0 And addrnum <= 30 Then '      ' check everything else
                     high = Val(txtAddr.Text)
                     low = 0
                     Module3.addr = high
@@ -447,9 +445,9 @@ showaddr:
 
 
             Device = Val(txtAddr.Text)
-            ' A nonzero tmp4 means a listener answered. For a plain 0 to 30 address, low is 0.
-            GPIB32Funcs.ibln(Bd, high, low, tmp4)
-            If (tmp4 = 0) Then
+            ' A nonzero listen means a listener answered. For a plain 0 to 30 address, low is 0.
+            GPIB32Funcs.ibln(Bd, high, low, listen)
+            If (listen = 0) Then
                 txtResults.Text = "Device not present at address " & Str(Device) & ".  Check device address and retry"
                 Beep()
             Else

@@ -82,7 +82,7 @@ Friend Class Form1
         ' send command
         combCmd.Text = ""
         GPIB32Funcs.DevClear(Bd, Module3.addr)
-        If ((GPIB32Funcs.ibsta And EERR)) Then
+        If (GPIB32Funcs.ibsta And EERR) Then
             gpiberr("DevCLr Error")
             txtError.Text = RetMsg
             txtError.Visible = True
@@ -212,7 +212,7 @@ showaddr:
 
         combCmd.Text = ""
         GPIB32Funcs.SendIFC(Bd)
-        If ((GPIB32Funcs.ibsta And EERR)) Then
+        If (GPIB32Funcs.ibsta And EERR) Then
             gpiberr("SendIFC Error")
             txtError.Text = RetMsg
             txtError.Visible = True
@@ -288,7 +288,7 @@ showaddr:
                     cmdOpenFile.Enabled = True
                     cmdStopRecord.Enabled = False
                     cmdStartRecord.Enabled = True
-                    ckAuto.CheckState = 1 '        'set auto query to true
+                    ckAuto.CheckState = System.Windows.Forms.CheckState.Checked '        'set auto query to true
                 End If
             End If
         End If
@@ -366,7 +366,7 @@ showaddr:
         Else
             txtError.Visible = False
             ' automatically queries  -- will read a response if the command contains a "?" anywhere
-            If ckAuto.CheckState = 1 And Not InStr(sendstring, "?") = 0 Then
+            If ckAuto.CheckState = System.Windows.Forms.CheckState.Checked And Not InStr(sendstring, "?") = 0 Then
                 'auto query mode is set and the question mark is in the query instring
                 cmdRead_Click(cmdRead, New System.EventArgs())
             Else
@@ -471,7 +471,7 @@ selxit:
         Dim result As Short
 
         GPIB32Funcs.ReadStatusByte(Bd, Module3.addr, result)
-        If ((GPIB32Funcs.ibsta And EERR)) Then
+        If (GPIB32Funcs.ibsta And EERR) Then
             gpiberr("SPoll Error")
             txtError.Text = RetMsg
             txtError.Visible = True
@@ -487,7 +487,7 @@ selxit:
         Dim Revstring As String
 
         ' NL is CR followed by LF, used to put result messages on separate lines.
-        NL = Chr((13)) & Chr((10))
+        NL = vbCrLf
         SPACE80S = Space(80)
         Revstring = "Revised 05-02-2007"
         txtRev.Text = Revstring 'show the revision number at lower right
@@ -546,7 +546,7 @@ selxit:
     Private Sub cmdTrig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTrig.Click
         combCmd.Text = ""
         GPIB32Funcs.Trigger(Bd, Module3.addr)
-        If ((GPIB32Funcs.ibsta And EERR)) Then
+        If (GPIB32Funcs.ibsta And EERR) Then
             gpiberr("DevTrigger Error")
             txtError.Text = RetMsg
             txtError.Visible = True
